@@ -1,0 +1,72 @@
+' Stands in for the Obvidor server, which cannot be had here: the two SOAP services the client
+' calls (/Service.asmx, /PhoneService.asmx, answered by SoapCore) and the upload and download
+' handlers (/Upload.ashx, /Download.ashx), working on a small store that starts from data.xml.
+' Start: dotnet run --project stubs/Server -- --urls http://127.0.0.1:55747
+Imports System.Threading
+Imports Microsoft.AspNetCore.Builder
+Imports Microsoft.AspNetCore.Http
+Imports Microsoft.AspNetCore.WebUtilities
+Imports Microsoft.Extensions.DependencyInjection
+Imports Microsoft.Net.Http.Headers
+Imports SoapCore
+
+Module Program
+
+    Sub Main(args As String())
+        Store.Start(Path.Combine(AppContext.BaseDirectory, "data.xml"), Path.Combine(AppContext.BaseDirectory, "run"))
+        Dim builder = WebApplication.CreateBuilder(args)
+        builder.Services.AddSoapCore()
+        builder.Services.AddSingleton(Of ObvidorWebService.Service)()
+        builder.Services.AddSingleton(Of ObvidorPhoneWebService.PhoneService)()
+        Dim app = builder.Build()
+
+        ' One request at a time, so the store needs no locks.
+        Dim gate As New SemaphoreSlim(1)
+        app.Use(Async Function(context As HttpContext, [next] As RequestDelegate) As Task
+                    Await gate.WaitAsync()
+                    Try
+                        Await [next](context)
+                    Finally
+                        gate.Release()
+                    End Try
+                End Function)
+
+        DirectCast(app, IApplicationBuilder).UseSoapEndpoint(Of ObvidorWebService.Service)(Sub(o) SoapOptions(o, "/Service.asmx"))
+        DirectCast(app, IApplicationBuilder).UseSoapEndpoint(Of ObvidorPhoneWebService.PhoneService)(Sub(o) SoapOptions(o, "/PhoneService.asmx"))
+        app.MapPost("/Upload.ashx", AddressOf Upload)
+        app.MapGet("/Download.ashx", AddressOf Download)
+        app.Run()
+    End Sub
+
+    Private Sub SoapOptions(o As SoapCoreOptions, path As String)
+        o.Path = path
+        o.EncoderOptions = {New SoapEncoderOptions()}
+        o.SoapSerializer = SoapSerializer.XmlSerializer
+    End Sub
+
+    ''' <summary>
+    ''' Stores the multipart field "file" at the server path ?path=. The client's Uploader ends the
+    ''' body with a plain delimiter instead of the closing one, so only the first part is read.
+    ''' </summary>
+    Private Async Function Upload(context As HttpContext) As Task(Of IResult)
+        Dim boundary = HeaderUtilities.RemoveQuotes(MediaTypeHeaderValue.Parse(context.Request.ContentType).Boundary).Value
+        Dim section = Await New MultipartReader(boundary, context.Request.Body).ReadNextSectionAsync()
+        Dim target = Store.DiskPath(context.Request.Query("path"))
+        Directory.CreateDirectory(Path.GetDirectoryName(target))
+        Using file = System.IO.File.Create(target)
+            Await section.Body.CopyToAsync(file)
+        End Using
+        Return Results.Ok()
+    End Function
+
+    ''' <summary>
+    ''' Returns the file at the server path c, named z; both are encrypted with the client's
+    ''' Encryption64 and the default key (a, f, g and p serve the real server's checks only).
+    ''' </summary>
+    Private Function Download(context As HttpContext) As IResult
+        Dim target = Store.DiskPath(Store.Dec64(context.Request.Query("c"), Store.DefaultKey))
+        If Not System.IO.File.Exists(target) Then Return Results.NotFound()
+        Return Results.File(System.IO.File.ReadAllBytes(target), "application/octet-stream", Store.Dec64(context.Request.Query("z"), Store.DefaultKey))
+    End Function
+
+End Module
