@@ -1,6 +1,13 @@
 Imports System.Windows
 
 ''' <summary>
+''' The local state a file must have to be added: the same state as File.RemoteFileState.Ok.
+''' </summary>
+Public Enum FileState
+    Clean = File.RemoteFileState.Ok
+End Enum
+
+''' <summary>
 ''' Maps a remote state to its warning text from application resources. Ok and unlisted states
 ''' give Nothing, meaning no warning.
 ''' </summary>

@@ -97,8 +97,10 @@ Public Class Permissions
 
         Dim groupPerms2 As String() = groupPerms.Split(",")
         For Each tmpP As String In groupPerms2
-            Dim groupPerm = tmpP.Split("|")
-            Ret.AddGroupPermission(Int32.Parse(groupPerm(0)), groupPerm(1))
+            If Not String.IsNullOrEmpty(tmpP) Then
+                Dim groupPerm = tmpP.Split("|")
+                Ret.AddGroupPermission(Int32.Parse(groupPerm(0)), groupPerm(1))
+            End If
         Next
 
         Return Ret
@@ -113,8 +115,9 @@ Public Class Permissions
             Ret = Ret.Substring(0, Ret.Length - 1)
         End If
 
+        ' The "&" always separates the two parts, so FromString reads back user permissions alone.
+        Ret &= "&"
         If (_groupPermissions.Count() > 0) Then
-            Ret &= "&"
             For Each Perm As KeyValuePair(Of Integer, Permission) In _groupPermissions
                 Ret = Ret & Perm.Key & "|" & PermissionToString(Perm.Value) & ","
             Next

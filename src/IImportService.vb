@@ -1,0 +1,5 @@
+Public Interface IImportService
+    Function GetFoldersOfUser(User As User) As List(Of ImportFolder)
+    Function CreateFolder(Folder As ImportFolder) As ImportFolder
+    Sub DeleteFolder(FolderID As Integer)
+End Interface

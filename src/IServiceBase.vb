@@ -1,0 +1,3 @@
+Public Interface IServiceBase
+    Sub setCurrentUser(ByRef user As User)
+End Interface

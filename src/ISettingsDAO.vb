@@ -1,0 +1,3 @@
+Public Interface ISettingsDAO
+    Inherits IFileSettingsDAO, ILoginSettingsDAO
+End Interface
