@@ -48,7 +48,7 @@ Module Program
     ''' Stores the multipart field "file" at the server path ?path=. The client's Uploader ends the
     ''' body with a plain delimiter instead of the closing one, so only the first part is read.
     ''' </summary>
-    Private Async Function Upload(context As HttpContext) As Task(Of IResult)
+    Private Async Function Upload(context As HttpContext) As Task
         Dim boundary = HeaderUtilities.RemoveQuotes(MediaTypeHeaderValue.Parse(context.Request.ContentType).Boundary).Value
         Dim section = Await New MultipartReader(boundary, context.Request.Body).ReadNextSectionAsync()
         Dim target = Store.DiskPath(context.Request.Query("path"))
@@ -56,17 +56,21 @@ Module Program
         Using file = System.IO.File.Create(target)
             Await section.Body.CopyToAsync(file)
         End Using
-        Return Results.Ok()
     End Function
 
     ''' <summary>
     ''' Returns the file at the server path c, named z; both are encrypted with the client's
     ''' Encryption64 and the default key (a, f, g and p serve the real server's checks only).
     ''' </summary>
-    Private Function Download(context As HttpContext) As IResult
+    Private Async Function Download(context As HttpContext) As Task
         Dim target = Store.DiskPath(Store.Dec64(context.Request.Query("c"), Store.DefaultKey))
-        If Not System.IO.File.Exists(target) Then Return Results.NotFound()
-        Return Results.File(System.IO.File.ReadAllBytes(target), "application/octet-stream", Store.Dec64(context.Request.Query("z"), Store.DefaultKey))
+        If Not System.IO.File.Exists(target) Then
+            context.Response.StatusCode = 404
+            Return
+        End If
+        context.Response.ContentType = "application/octet-stream"
+        context.Response.Headers.ContentDisposition = "attachment; filename=""" & Store.Dec64(context.Request.Query("z"), Store.DefaultKey) & """"
+        Await context.Response.SendFileAsync(target)
     End Function
 
 End Module

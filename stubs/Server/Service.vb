@@ -319,7 +319,7 @@ Namespace ObvidorWebService
             If v Is Nothing Then Return 2
             If d.<ver>.Any(Function(x) x.@nr > nP_VerNr) Then Return 1
             Dim changed = XmlConvert.ToDateTime(v.@date, XmlDateTimeSerializationMode.Utc) - dtP_DokDatum.ToUniversalTime()
-            Return If(Math.Abs(changed.TotalSeconds) >= 1, 3, 5)
+            Return If(Math.Abs(changed.TotalMilliseconds) >= 1, 3, 5)
         End Function
 
         ''' <summary>The newest version of each document in the folder whose file name matches.</summary>

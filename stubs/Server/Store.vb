@@ -150,9 +150,9 @@ Public Module Store
         Return If(codes.Contains("S"), "S", If(codes.Contains("L"), "L", "K"))
     End Function
 
-    ''' <summary>A document's own permissions, or its folder's when it has none.</summary>
+    ''' <summary>A document's own permissions, or its folder's when it has none ("" or "&amp;").</summary>
     Public Function DocPerm(p As XElement, d As XElement) As String
-        Return If(d.@perm <> "", d.@perm, Folder(p, d.@tree).@perm)
+        Return If(d.@perm.Trim("&"c) <> "", d.@perm, Folder(p, d.@tree).@perm)
     End Function
 
     ''' <summary>The user's code on a document; its owner may always read and write it.</summary>
@@ -192,9 +192,8 @@ Public Module Store
 
     ''' <summary>A new version row, sized from the uploaded file at its server path.</summary>
     Public Function NewVersion(nr As Integer, name As String, extension As String, serverPath As String) As XElement
-        Dim now = DateTime.Now
         Return <ver nr=<%= nr %> name=<%= name %> ext=<%= extension %> path=<%= Norm(serverPath) %>
-                   size=<%= Size(serverPath) %> date=<%= XmlConvert.ToString(now.AddTicks(-(now.Ticks Mod TimeSpan.TicksPerSecond)), XmlDateTimeSerializationMode.Local) %>/>
+                   size=<%= Size(serverPath) %> date=<%= XmlConvert.ToString(DateTime.Now, XmlDateTimeSerializationMode.Local) %>/>
     End Function
 #End Region
 
