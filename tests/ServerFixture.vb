@@ -15,22 +15,28 @@ Public Class ServerFixture
     Private _server As Process
 
     Public Sub New()
+        If Answers() Then Throw New InvalidOperationException("port 55747 is taken: stop the server stand-in running there")
         ' tests/bin/<configuration>/net48 → stubs/Server/bin/<configuration>/net10.0
         Dim testDir As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Dim dll = IO.Path.Combine(testDir.Parent.Parent.Parent.Parent.FullName, "stubs", "Server", "bin", testDir.Parent.Name, "net10.0", "ObvidorServer.dll")
         _server = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ --urls http://127.0.0.1:55747") With {.UseShellExecute = False})
         For i = 1 To 300
-            Try
-                Using New TcpClient("127.0.0.1", 55747)
-                End Using
-                Return
-            Catch ex As SocketException
-                If _server.HasExited Then Exit For
-                Thread.Sleep(100)
-            End Try
+            If Answers() Then Return
+            If _server.HasExited Then Exit For
+            Thread.Sleep(100)
         Next
         Throw New InvalidOperationException("the server stand-in did not start: " & dll)
     End Sub
+
+    Private Shared Function Answers() As Boolean
+        Try
+            Using New TcpClient("127.0.0.1", 55747)
+            End Using
+            Return True
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not _server.HasExited Then _server.Kill()
