@@ -178,6 +178,14 @@ Public Class ServerFileTests
     End Sub
 
     <Fact>
+    Public Sub ADefectPhotoGoesUpAndItsLocalCopyIsDeleted()
+        Dim file = LocalFile("Crack.jpg", 500)
+        Assert.Null(Upload(Sub() _uploads.addDefectsImage(1, file)))
+        Assert.False(IO.File.Exists(file.ClientFilePath.GetPath()))
+        Assert.Equal(500D, _web.getFileSize(file).ToByte())
+    End Sub
+
+    <Fact>
     Public Sub ADocumentGoesIntoAPackage()
         Dim file = LocalFile("Packed.txt", 10)
         Assert.Null(Upload(Sub() _uploads.uploadNewFile(file, False)))

@@ -19,7 +19,7 @@ Public Class ServerFixture
         ' tests/bin/<configuration>/net48 → stubs/Server/bin/<configuration>/net10.0
         Dim testDir As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Dim dll = IO.Path.Combine(testDir.Parent.Parent.Parent.Parent.FullName, "stubs", "Server", "bin", testDir.Parent.Name, "net10.0", "ObvidorServer.dll")
-        _server = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ --urls http://127.0.0.1:55747") With {.UseShellExecute = False})
+        _server = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ --urls http://127.0.0.1:55747 --Logging:LogLevel:Default=Warning") With {.UseShellExecute = False})
         For i = 1 To 300
             If Answers() Then Return
             If _server.HasExited Then Exit For
