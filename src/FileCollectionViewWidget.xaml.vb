@@ -70,7 +70,7 @@ Partial Public Class FileCollectionView
     ''' </summary>
     Public Sub SetItemsSource(ByRef collection As ObservableCollection(Of File))
         Me.Items = New FileViewModelCollection(collection)
-        Me.TreeItemProvider = New TreeItemProvider(Me.Items, TreeItemProvider.Mode.ByPath, Me.TreeViewItemSelectedHandler)
+        Me.TreeItemProvider = New TreeItemProvider(Me.Items, TreeItemProvider.Mode.ClientPath, Me.TreeViewItemSelectedHandler)
         Me.TreeView.ItemsSource = Me.TreeItemProvider.Root.Children
         Me.ListView.ItemsSource = Items
         initFilter()

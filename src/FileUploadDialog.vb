@@ -108,7 +108,7 @@ Public Class FileUploadDialog
                 ' The search pattern is built by the settings service from the local file
                 ' name. It is matched against Filename in the file's own project and
                 ' destination folder only.
-                Dim foundFiles = _fileService.findFiles(file.ProjectID, file.DestinationTreeID, Web.Services2.Documents.IFileWebService.MatchingField.Filename, _settingsService.GetIdentifyVersionRegex(file.ClientFilePath.GetFilename))
+                Dim foundFiles = _fileService.findFiles(file.ProjectID, file.DestinationTreeID, IFileWebService.MatchingField.Filename, _settingsService.GetIdentifyVersionRegex(file.ClientFilePath.GetFilename))
                 If (foundFiles.Count > 0) Then
                     dialog.AddFile(file, foundFiles)
                 End If

@@ -53,7 +53,7 @@ Class MainWindow
         AddHandler _webBrowserHandler.LoginPageHidden, AddressOf HideLoginWidget
 
         FileWidget.init(_userService, _fileService, _downloadService, _uploadService, _projectService, _settingsService)
-        LoginWidget.init(_userService, _settingsService)
+        LoginWidget.init(_userService, _settingsService, True)
     End Sub
 
 
