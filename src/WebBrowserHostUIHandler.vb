@@ -37,9 +37,9 @@ Public Class WebBrowserHostUIHandler
     End Function
 
     Public Sub Apply()
-        Dim wb = ActiveX()
-        If wb Is Nothing OrElse wb.Document Is Nothing Then Return
         Try
+            Dim wb = ActiveX()
+            If wb Is Nothing OrElse wb.Document Is Nothing Then Return
             wb.Silent = ScriptErrorsSuppressed
             wb.ExecWB(SHDocVw.OLECMDID.OLECMDID_OPTICAL_ZOOM, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DONTPROMPTUSER, CObj(_zoom), Nothing)
             If Not IsWebBrowserContextMenuEnabled Then
