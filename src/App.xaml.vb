@@ -78,18 +78,22 @@ Partial Public Class App
         _uploadService = New UploadService(fileWebService, fileDAO, _projectService, userValidator, fileValidator)
         Dim importService As New ImportService(New ImportFileDAO(userDAO, dbPath, DB_PW), _uploadService, _settingsService, fileWebService, fileshareWebService)
 
-        ' The logged-in user, or Nothing, goes to every service that holds one, and is kept for
-        ' the next start's auto-login.
+        ' The logged-in user, or Nothing, goes to every service that holds one; the upload
+        ' service passes it on to the shared file web service and the project service. The
+        ' import service comes last, since its watchers upload at once.
         Dim setUser = Sub(user As User)
                           _settingsService.setCurrentUser(user)
                           downloadService.setCurrentUser(user)
                           _uploadService.setCurrentUser(user)
                           CType(fileshareWebService, IFileshareWebService).setCurrentUser(user)
-                          importService.setCurrentUser(user)
                           fileWebService.setLanguage(_settingsService.getLanguage())
-                          _settingsService.setAutoLoginUser(user)
+                          importService.setCurrentUser(user)
                       End Sub
-        AddHandler _userService.UserLoggedIn, Sub(ByRef user As User) setUser(user)
+        ' The logged-in user is kept for the next start's auto-login.
+        AddHandler _userService.UserLoggedIn, Sub(ByRef user As User)
+                                                  setUser(user)
+                                                  _settingsService.setAutoLoginUser(user)
+                                              End Sub
         AddHandler _userService.UserLoggedOut, Sub() setUser(Nothing)
 
         If e.Args.Length > 0 Then
