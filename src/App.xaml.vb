@@ -34,7 +34,7 @@ Partial Public Class App
     Private Sub App_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
         Dim createdNew As Boolean
         _instance = New Mutex(True, "Obvidor.WinClient", createdNew)
-        If Not createdNew Then
+        If Not createdNew AndAlso e.Args.Length = 0 Then
             SendMessage(FindWindow(Nothing, MAIN_WINDOW_TITLE), WM_SETTEXT, IntPtr.Zero, MAIN_WINDOW_TITLE)
             Shutdown()
             Return
@@ -118,22 +118,30 @@ Partial Public Class App
         End If
 
         Dim dialog As UploadDialogBase
-        If IO.Directory.Exists(paths(0)) Then
-            Dim directoryDialog As New DirectoryUploadDialog(_userService, _fileService, _projectService, _uploadService, _settingsService)
-            directoryDialog.Add(paths(0))
-            dialog = directoryDialog
-        Else
-            Dim fileDialog As New FileUploadDialog(_userService, _fileService, _projectService, _uploadService, _settingsService)
-            For Each p In paths.Where(Function(x) IO.File.Exists(x))
-                Dim file As New File With {.ClientFilePath = New FilePath(p), .CreateDate = Date.Now,
-                                           .Size = New FileSize(New IO.FileInfo(p).Length, FileSize.Format.B)}
-                file.DisplayName = file.ClientFilePath.GetFilenameWithoutSuffix()
-                fileDialog.AddFile(file)
-            Next
-            dialog = fileDialog
-        End If
+        Try
+            If IO.Directory.Exists(paths(0)) Then
+                Dim directoryDialog As New DirectoryUploadDialog(_userService, _fileService, _projectService, _uploadService, _settingsService)
+                directoryDialog.Add(paths(0))
+                dialog = directoryDialog
+            Else
+                Dim fileDialog As New FileUploadDialog(_userService, _fileService, _projectService, _uploadService, _settingsService)
+                For Each p In paths.Where(Function(x) IO.File.Exists(x))
+                    Dim file As New File With {.ClientFilePath = New FilePath(p), .CreateDate = Date.Now,
+                                               .Size = New FileSize(New IO.FileInfo(p).Length, FileSize.Format.B)}
+                    file.DisplayName = file.ClientFilePath.GetFilenameWithoutSuffix()
+                    fileDialog.AddFile(file)
+                Next
+                dialog = fileDialog
+            End If
+        Catch ex As SystemException
+            ErrorDialog.Show(ex.ErrorCode)
+            Shutdown()
+            Return
+        End Try
         dialog.showMenuBar(True)
-        AddHandler dialog.SwitchUser, Sub() LoginWithDialog()
+        AddHandler dialog.SwitchUser, Sub()
+                                          If LoginWithDialog() Then dialog.showMenuBar(True)
+                                      End Sub
         AddHandler dialog.Closed, Sub() Shutdown()
         dialog.Show()
     End Sub

@@ -17,6 +17,7 @@ Public Class FileUpdateDialog
         FileInfoWidget.SetPermissionsEditable(False)
         Title = Application.Current.FindResource("FileUpdateDialogTitle")
         ListView.setTreeViewDisplayMode(TreeItemProvider.Mode.ServerPath)
+        ListView.setViewsVisible(True, True)
     End Sub
 
     Public Sub AddFile(ByRef file As File)

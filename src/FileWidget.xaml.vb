@@ -37,6 +37,7 @@ Public Class FileWidget
         ' it.
         ListViewDownloads.SetItemsSource(_downloads)
         ListViewDownloads.setTreeViewDisplayMode(Mode.ServerPath)
+        ListViewDownloads.setViewsVisible(True, True)
 
         FileSystemExplorer.InitTreeView(_settingsService)
         AddHandler FileSystemExplorer.UploadFiles, AddressOf FileSystemExplorer_UploadFilesClicked

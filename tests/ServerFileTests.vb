@@ -99,6 +99,18 @@ Public Class ServerFileTests
     End Sub
 
     <Fact>
+    Public Sub AScanGoesUpAsANewVersionWithoutABaseVersion()
+        Dim file = LocalFile("Scanned.pdf", 100)
+        Assert.Null(Upload(Sub() _uploads.uploadNewFile(file, False)))
+        ' As UpdateDocumentScanDialog does: the scan knows the document, not a version of it.
+        Dim scan = LocalFile("Scan.pdf", 150)
+        scan.FileID = file.FileID
+        scan.FileVersion = 0
+        Assert.Null(Upload(Sub() _uploads.uploadNewFileVersion(scan, True)))
+        Assert.Equal(150D, _files.getFile(file.FileID, 1, 2).Size.ToByte())
+    End Sub
+
+    <Fact>
     Public Sub AFileOverTheMaximumUploadSizeIsRefused()
         ' The data file allows 0.5 MB per upload.
         Dim file = LocalFile("Big.bin", 512 * 1024 + 1)

@@ -316,6 +316,8 @@ Namespace ObvidorWebService
         Public Function fcGetDokNew(sP_Key As String, nP_DBNr As Integer, nP_ManID As Integer, nP_UserID As Integer, nP_ProID As Integer, nP_DokID As Integer, nP_VerNr As Integer, dtP_DokDatum As Date) As Integer Implements IServiceExample.fcGetDokNew
             CheckKey(sP_Key)
             Dim d = Document(Project(nP_DBNr, nP_ProID), nP_DokID), v = Version(d, nP_VerNr)
+            ' A scan has no base version: 0 names none, so it is not reported as gone.
+            If nP_VerNr = 0 Then Return 0
             If v Is Nothing Then Return 2
             If d.<ver>.Any(Function(x) x.@nr > nP_VerNr) Then Return 1
             Dim changed = XmlConvert.ToDateTime(v.@date, XmlDateTimeSerializationMode.Utc) - dtP_DokDatum.ToUniversalTime()
