@@ -25,6 +25,6 @@ Public Class DocumentTreeItem
     End Property
 
     Private Sub OnViewModelChange()
-        NotifyPropertyChanged()
+        NotifyPropertyChanged(Nothing)
     End Sub
 End Class

@@ -32,6 +32,7 @@ Public Class FileViewModel
         Set(value As ProcessingState)
             _state = value
             NotifyPropertyChanged()
+            NotifyPropertyChanged(NameOf(Image))
         End Set
     End Property
 
@@ -47,7 +48,14 @@ Public Class FileViewModel
 
     Public ReadOnly Property Image As Object
         Get
-            Return ImageOf(File.ClientFilePath.GetSuffix())
+            Select Case State
+                Case ProcessingState.Success
+                    Return Application.Current.FindResource("ImageOKWithPadding")
+                Case ProcessingState.Failure
+                    Return Application.Current.FindResource("ImageErrorWithPadding")
+                Case Else
+                    Return ImageOf(File.ClientFilePath.GetSuffix())
+            End Select
         End Get
     End Property
 

@@ -32,6 +32,7 @@ Public Class ImportFolderViewModel
         _status = EntityStatus.Created
         _localDirectory = LocalDirectory
         _project = projects.First()
+        _project.SetDirRootNode(_projectService.getDirectoryTree(_project.ID))
         _remoteDirectory = _project.DirRootNode()
         _package = _dummyPackage
         FetchDocumentPackages(_project, -1)
@@ -68,6 +69,7 @@ Public Class ImportFolderViewModel
     Public Property Project As Project
         Set(value As Project)
             Me._project = value
+            Me._project.SetDirRootNode(_projectService.getDirectoryTree(Me._project.ID))
             Me.RemoteDirectory = Me._project.DirRootNode()
             FetchDocumentPackages(_project, -1)
             Me.Status = ImportFolderViewModel.EntityStatus.Edited

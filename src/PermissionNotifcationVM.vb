@@ -19,7 +19,7 @@ Public Class UserGroupPermissionNotificationVM
             End If
         Next
         SetPermission(per)
-        NotifyPropertyChanged()
+        NotifyPropertyChanged(Nothing)
     End Sub
 
     ''' <summary>
@@ -52,7 +52,7 @@ Public Class UserPermissionNotificationVM
             End If
         Next
         SetPermission(per)
-        NotifyPropertyChanged()
+        NotifyPropertyChanged(Nothing)
     End Sub
 
     ''' <summary>
