@@ -24,7 +24,7 @@ Namespace ObvidorPhoneWebService
 
         Public Function fcGetUserPro(sP_Key As String, nP_DBNr As Integer, nP_ManID As Integer, nP_UserID As Integer, nP_SynchData As Integer) As Byte() Implements IPhoneServiceExample.fcGetUserPro
             CheckKey(sP_Key)
-            Dim projects = Client(nP_DBNr, nP_ManID).<project>.Where(Function(p) Ids(p.@users).Contains(nP_UserID))
+            Dim projects = UserProjects(Client(nP_DBNr, nP_ManID), nP_UserID)
             Return Zip(("ID,Name", projects.Select(Function(p) New Object() {CInt(p.@id), p.@name})))
         End Function
 
@@ -37,7 +37,7 @@ Namespace ObvidorPhoneWebService
             Dim p = Project(nP_DBNr, nP_ProID)
             Return Zip(("ProjectID,ID,ParentID,Depth,Name,Writeable,CreateFolder",
                         p.<folder>.Select(Function(f) New Object() {nP_ProID, CInt(f.@id), CInt(f.@parent), Ancestors(p, f).Count - 1, f.@name,
-                                                                     Code(p, f.@perm, nP_UserID) = "S", Ids(f.@addFolder).Contains(nP_UserID)})))
+                                                                     MayAddDocument(p, f, nP_UserID), Ids(f.@addFolder).Contains(nP_UserID)})))
         End Function
 
         Public Function fcDocInfoTextsEnabled(sP_Key As String, nP_DBNr As Integer, nP_ManID As Integer, nP_UserID As Integer) As Boolean Implements IPhoneServiceAt.fcDocInfoTextsEnabled

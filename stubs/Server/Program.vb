@@ -1,6 +1,7 @@
 ' Stands in for the Obvidor server, which cannot be had here: the two SOAP services the client
-' calls (/Service.asmx, /PhoneService.asmx, answered by SoapCore) and the upload and download
-' handlers (/Upload.ashx, /Download.ashx), working on a small store that starts from data.xml.
+' calls (/Service.asmx, /PhoneService.asmx, answered by SoapCore), the upload and download
+' handlers (/Upload.ashx, /Download.ashx) and the web pages of the client's browser (Pages.vb),
+' working on a small store that starts from data.xml.
 ' Start: dotnet run --project stubs/Server -- --urls http://127.0.0.1:55747
 Imports System.Threading
 Imports Microsoft.AspNetCore.Builder
@@ -35,6 +36,9 @@ Module Program
         DirectCast(app, IApplicationBuilder).UseSoapEndpoint(Of ObvidorPhoneWebService.PhoneService)(Sub(o) SoapOptions(o, "/PhoneService.asmx"))
         app.MapPost("/Upload.ashx", AddressOf Upload)
         app.MapGet("/Download.ashx", AddressOf Download)
+        app.MapGet("/login.aspx", AddressOf LoginPage)
+        app.MapPost("/login.aspx", AddressOf LoginPost)
+        app.MapGet("/pl/documents.aspx", AddressOf DocumentsPage)
         app.Run()
     End Sub
 

@@ -142,7 +142,7 @@ Namespace ObvidorWebService
         Public Function fcGetCreateFilePermission(Key As String, DBNr As Integer, ClientID As Integer, UserID As Integer, ProjectID As Integer, TreeID As Integer) As Boolean Implements IServiceAt.fcGetCreateFilePermission
             CheckKey(Key)
             Dim p = Project(DBNr, ProjectID), f = Folder(p, TreeID)
-            Return f IsNot Nothing AndAlso Code(p, f.@perm, UserID) = "S"
+            Return MayAddDocument(p, f, UserID)
         End Function
 
         Public Function fcGetFolderAddBerechtDetail(sP_Key As String, nP_DBNr As Integer, nP_ManID As Integer, nP_UserID As Integer, nP_ProID As Integer, nP_TreeID As Integer) As Boolean Implements IServiceExample.fcGetFolderAddBerechtDetail
@@ -257,7 +257,7 @@ Namespace ObvidorWebService
             CheckKey(sP_Key)
             Dim c = Client(nP_DBNr, nP_ManID), p = Project(nP_DBNr, nP_ProID), f = Folder(p, nP_TreeID)
             Dim serverPath = UserDir(c, nP_UserID) & "\documents\" & Dec(sP_VerNameIntern)
-            If f Is Nothing OrElse Code(p, f.@perm, nP_UserID) <> "S" OrElse Size(serverPath) < 0 Then Return 0
+            If Not MayAddDocument(p, f, nP_UserID) OrElse Size(serverPath) < 0 Then Return 0
             Dim id = NextId("doc")
             p.Add(<doc id=<%= id %> tree=<%= nP_TreeID %> owner=<%= nP_UserID %> perm=<%= Dec(sP_Berecht) %> notify=<%= Dec(sP_Benach) %>
                       desc=<%= Dec(sP_Beschreib) %> t1=<%= Dec(sP_Text1) %> t2=<%= Dec(sP_Text2) %> t3=<%= Dec(sP_Text3) %> t4=<%= Dec(sP_Text4) %>>
@@ -368,7 +368,7 @@ Namespace ObvidorWebService
 
         Public Function fcGetWriteDefectPermission(Key As String, DBNr As Integer, ClientID As Integer, UserID As Integer, ProjectID As Integer, DefectID As Integer) As Boolean Implements IServiceAt.fcGetWriteDefectPermission
             CheckKey(Key)
-            Return Ids(Project(DBNr, ProjectID).<defect>.FirstOrDefault(Function(x) x.@id = DefectID)?.@users).Contains(UserID)
+            Return MayWriteDefect(Project(DBNr, ProjectID).<defect>.FirstOrDefault(Function(x) x.@id = DefectID), UserID)
         End Function
 
         ''' <summary>Adds a photo, uploaded into the user's defect_images folder, to a defect.</summary>

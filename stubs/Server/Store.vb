@@ -159,6 +159,21 @@ Public Module Store
     Public Function DocCode(p As XElement, d As XElement, userID As Integer) As String
         Return If(d Is Nothing, "K", If(d.@owner = userID, "S", Code(p, DocPerm(p, d), userID)))
     End Function
+
+    ''' <summary>The projects whose users include the user.</summary>
+    Public Function UserProjects(c As XElement, userID As Integer) As IEnumerable(Of XElement)
+        Return c.<project>.Where(Function(p) Ids(p.@users).Contains(userID))
+    End Function
+
+    ''' <summary>Whether the user may add documents to the folder: his code on it is S.</summary>
+    Public Function MayAddDocument(p As XElement, f As XElement, userID As Integer) As Boolean
+        Return f IsNot Nothing AndAlso Code(p, f.@perm, userID) = "S"
+    End Function
+
+    ''' <summary>Whether the defect's users include the user (who may then add photos to it).</summary>
+    Public Function MayWriteDefect(defect As XElement, userID As Integer) As Boolean
+        Return Ids(defect?.@users).Contains(userID)
+    End Function
 #End Region
 
 #Region "files"
