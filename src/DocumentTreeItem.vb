@@ -13,14 +13,8 @@ Public Class DocumentTreeItem
 
     Public Overrides ReadOnly Property Image As Object
         Get
-            Select Case ViewModel().State
-                Case FileViewModel.ProcessingState.Success
-                    Return Application.Current.FindResource("ImageOKWithPadding")
-                Case FileViewModel.ProcessingState.Failure
-                    Return Application.Current.FindResource("ImageErrorWithPadding")
-                Case Else
-                    Return ViewModel().Image
-            End Select
+            ' FileViewModel.Image picks the OK or error image by State, else the suffix image.
+            Return ViewModel().Image
         End Get
     End Property
 
