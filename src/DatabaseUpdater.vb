@@ -57,6 +57,10 @@ Public Class DatabaseUpdater
 
             Return True
         Catch e As Exception
+            ' Puts the old database back, so its data stays and the next start migrates it again.
+            If My.Computer.FileSystem.FileExists(getTmpDatabasePath()) Then
+                My.Computer.FileSystem.MoveFile(getTmpDatabasePath(), getLocalDatabasePath(), True)
+            End If
             Return False
         End Try
     End Function
@@ -70,10 +74,15 @@ Public Class DatabaseUpdater
 
             oldDB.SetPath(getTmpDatabasePath())
             newDB.SetPath(getLocalDatabasePath())
+            ' Nothing to migrate on a first start: the old version's database does not exist.
+            If Not My.Computer.FileSystem.FileExists(oldDB.GetPath()) Then
+                Return
+            End If
 
             Dim data As DataSet = oldDB.Read()
             newDB.Write(data)
         Catch e As Exception
+            Throw
         End Try
     End Sub
 
