@@ -60,8 +60,8 @@ Public Class DirectoryUploadDialog
         If projectID >= 0 And treeID > 0 Then
             Dim project = _projects.Find(Function(x) x.ID = projectID)
             project.SetDirRootNode(_projectService.getDirectoryTree(project.ID))
-            _directory = project.DirRootNode.GetChild(treeID)
             ComboBox.SelectedItem = project
+            _directory = project.DirRootNode.GetChild(treeID)
             For Each file In _files
                 file.ProjectID = projectID
                 file.DestinationTreeID = _directory.ID
@@ -87,7 +87,7 @@ Public Class DirectoryUploadDialog
         'remove last backslash
         _rootPath = directory.Substring(0, directory.Length - 1)
         'remove directory name
-        _rootPath = directory.Substring(0, directory.LastIndexOf("\"))
+        _rootPath = _rootPath.Substring(0, _rootPath.LastIndexOf("\"))
 
         ' _rootPath ends up as the parent of the chosen folder. For example, C:\Data\Plans
         ' gives C:\Data, so the chosen folder itself appears as the first level in the tree.
@@ -207,7 +207,13 @@ Public Class DirectoryUploadDialog
         Try
             'Build Regex for each file
             For Each file In files
+                If ListView.Items.GetItem(file).State = FileViewModel.ProcessingState.Success Then
+                    Continue For
+                End If
                 Dim regex As String = GetRegex(file.ClientFilePath.GetFilename(), byFilename, byIdentifier, identifier)
+                If regex = "" Then
+                    Continue For
+                End If
 
                 'List of possible old file versions
                 Dim oldFiles = _fileService.findFiles(file.ProjectID, file.DestinationTreeID,
@@ -233,23 +239,23 @@ Public Class DirectoryUploadDialog
 
 
     ''' <summary>
-    ''' Example with identifier "-" and name "Plan-03.pdf": by file name gives "^Plan-03.pdf$",
-    ''' by identifier gives "^Plan", and both give "^Plan-03.pdf$|^Plan". The result is an empty
-    ''' string when only the identifier rule is on and the name lacks the identifier.
+    ''' Example with identifier "-" and name "Plan-03.pdf": by file name gives "^Plan-03\.pdf$",
+    ''' by identifier gives "^Plan", and both give "^Plan-03\.pdf$|^Plan". The result is an empty
+    ''' string when only the identifier rule is on and the identifier is empty or not in the name.
     ''' </summary>
     Private Function GetRegex(fileName As String, byFilename As Boolean, byIdentifier As Boolean, identifer As String) As String
-        ' The identifier rule is dropped for names that do not contain the identifier.
-        byIdentifier = byIdentifier And fileName.Contains(identifer)
+        ' The identifier rule is dropped for an empty identifier and for names without it.
+        byIdentifier = byIdentifier And Not String.IsNullOrEmpty(identifer) And fileName.Contains(identifer)
 
         Dim regex As String = ""
         If byFilename Then
-            regex += "^" + fileName + "$"
+            regex += "^" + Text.RegularExpressions.Regex.Escape(fileName) + "$"
         End If
         If byIdentifier And byFilename Then
             regex += "|"
         End If
         If byIdentifier Then
-            regex += "^" + fileName.Substring(0, fileName.IndexOf(identifer))
+            regex += "^" + Text.RegularExpressions.Regex.Escape(fileName.Substring(0, fileName.IndexOf(identifer)))
         End If
 
         Return regex
@@ -337,6 +343,8 @@ Public Class DirectoryUploadDialog
         For Each file In _files
             file.ProjectID = ComboBox.SelectedItem.ID
         Next
+        _directory = Nothing
+        TextBoxVirtualPath.Text = ""
         UpdateUI()
     End Sub
 
