@@ -175,10 +175,14 @@ Public Class DownloadService
     Public Sub downloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles _webClient.DownloadFileCompleted
         Log.Info("downloadCompleted: " + _currentFile.ToString)
 
-        'If file is canceled, remove file from disk and task is done
-        If (_cancelFlag) Then
+        'If file is canceled or failed, remove file from disk and task is done
+        If (_cancelFlag Or e.Cancelled Or e.Error IsNot Nothing) Then
+            If e.Error IsNot Nothing Then Log.Error("downloadCompleted failed", e.Error)
+
             'Remove not completed file from disk
-            My.Computer.FileSystem.DeleteFile(_currentFile.ClientFilePath.GetPath())
+            If My.Computer.FileSystem.FileExists(_currentFile.ClientFilePath.GetPath()) Then
+                My.Computer.FileSystem.DeleteFile(_currentFile.ClientFilePath.GetPath())
+            End If
 
             'Reset user canceled flag
             _cancelFlag = False

@@ -178,6 +178,11 @@ Public Class ServerFileTests
         GetType(DownloadService).GetField("_fileWebService", flags).SetValue(download, _web)
         Dim url As Uri = GetType(DownloadService).GetMethod("getDownloadUrl", flags).Invoke(download, {_user, _files.getFile(file.FileID, 1, 1)})
         Assert.Equal(IO.File.ReadAllBytes(file.ClientFilePath.GetPath()), New Net.WebClient().DownloadData(url))
+        ' A download that fails leaves no partial file and records nothing.
+        Dim part = LocalFile("Failed.txt", 10)
+        GetType(DownloadService).GetField("_currentFile", flags).SetValue(download, part)
+        download.downloadCompleted(Nothing, New ComponentModel.AsyncCompletedEventArgs(New Net.WebException("404"), False, Nothing))
+        Assert.False(IO.File.Exists(part.ClientFilePath.GetPath()))
     End Sub
 
     <Fact>
