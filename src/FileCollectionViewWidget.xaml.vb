@@ -52,6 +52,7 @@ Partial Public Class FileCollectionView
         End If
         If listViewVisible Then
             Me.ListView.Visibility = Visibility.Visible
+            Me.FilterStackPanel.Visibility = Visibility.Visible
         ElseIf treeViewVisible Then
             Me.TreeView.Visibility = Visibility.Visible
             Me.FilterStackPanel.Visibility = Visibility.Collapsed
