@@ -186,10 +186,14 @@ Partial Public Class FileInfoWidget
 			Dim strDest = ComboBox.SelectedItem.Name & dirSelect.SelectedDirNode.getPath()
 			Dim tag = ComboBox.SelectedItem.ID
 			'get projects
+			Dim wasEnabled = IsEnabled
+			IsEnabled = False
 			_projects.Clear()
 			For Each i In _projectService.getAllProjects()
 				_projects.Add(i)
 			Next
+			ComboBox.SelectedItem = _projects.ToList.Find(Function(x) x.ID = tag)
+			IsEnabled = wasEnabled
 			'set destination directory
 			For Each i In _files
 				i.DestinationTreeID = _selectedDirNodeID
@@ -425,17 +429,17 @@ Partial Public Class FileInfoWidget
 	Private Sub BtnPermissions_Click(sender As Object, e As RoutedEventArgs) Handles BtnPermissions.Click
 		If _files.Count > 0 And IsEnabled Then
 			Try
-				Dim permissions = _files.First.Permissions
-				' If the files have no permissions, or they differ, the dialog starts from the
-				' permissions of the selected folder.
-				If permissions.IsEmpty OrElse Not _files.TrueForAll(Function(x) x.Permissions.Equals(permissions)) Then
-					permissions = _fileService.GetPermissionsOfFolder(ComboBox.SelectedItem.ID, _selectedDirNodeID)
-				End If
 				Dim dirID = _selectedDirNodeID
 				' _selectedDirNodeID is -1 while no folder is chosen, so the project's root folder
 				' is used instead.
 				If dirID < 0 Then 'make sure that a directory is selected
 					dirID = ComboBox.SelectedItem.DirRootNode.ID
+				End If
+				Dim permissions = _files.First.Permissions
+				' If the files have no permissions, or they differ, the dialog starts from the
+				' permissions of the selected folder.
+				If permissions.IsEmpty OrElse Not _files.TrueForAll(Function(x) x.Permissions.Equals(permissions)) Then
+					permissions = _fileService.GetPermissionsOfFolder(ComboBox.SelectedItem.ID, dirID)
 				End If
 				Dim notification = New PermissionNotificationDialog(_userService, ComboBox.SelectedItem.ID, dirID, permissions)
 				' Permissions and notifications are applied to all files only when the dialog is
