@@ -410,7 +410,9 @@ Public Class FileWebService : Inherits WebServiceBase : Implements IFileWebServi
         Dim psPassword As String = _encryption.encryptString(_currentUser.Password)
         Dim psNewFolder As String = _encryption.encryptString(name)
 
-        Dim pnTreeNodeID As Integer = _obvidorWebService.fcAddTreeNode(psKey,
+        Dim pnTreeNodeID As Integer
+        Try
+            pnTreeNodeID = _obvidorWebService.fcAddTreeNode(psKey,
                                         _dbID,
                                         _currentUser.ClientID,
                                         _currentUser.ID,
@@ -419,10 +421,11 @@ Public Class FileWebService : Inherits WebServiceBase : Implements IFileWebServi
                                         ProjectID,
                                         treeID,
                                         psNewFolder, "", "")
-
-        ' The lock is released before the result is checked, so a failed insert still frees the
-        ' tree for other users.
-        releaseDirTreeLock(ProjectID)
+        Finally
+            ' The lock is released before the result is checked, so a failed insert still frees the
+            ' tree for other users.
+            releaseDirTreeLock(ProjectID)
+        End Try
 
         ' Only negative IDs count as failure here; zero is returned to the caller as a node ID.
         If pnTreeNodeID < 0 Then
@@ -720,11 +723,14 @@ Public Class FileWebService : Inherits WebServiceBase : Implements IFileWebServi
 
         Dim psKey As String = _encryption.encryptString(KEY)
 
-        Dim pnSuccess As Boolean = _obvidorWebService.fcDeleteFolder(psKey, _dbID, _currentUser.ClientID, _currentUser.ID, ProjectID, TreeID)
-
-        ' The lock is released before the result is checked, so a failed delete still frees the
-        ' tree for other users.
-        releaseDirTreeLock(ProjectID)
+        Dim pnSuccess As Boolean
+        Try
+            pnSuccess = _obvidorWebService.fcDeleteFolder(psKey, _dbID, _currentUser.ClientID, _currentUser.ID, ProjectID, TreeID)
+        Finally
+            ' The lock is released before the result is checked, so a failed delete still frees the
+            ' tree for other users.
+            releaseDirTreeLock(ProjectID)
+        End Try
 
         If Not pnSuccess Then
             Log.Error("Removing Folder failed")
