@@ -54,24 +54,32 @@ Public Class FolderWatcher
 
     Private Sub OnFileCreated(source As Object, e As FileSystemEventArgs)
         SyncLock (SyncLockObject)
-            If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                Log.Info("OnFileCreated: " & e.FullPath)
-                Dim ifile = New ImportFile(_folder, New FilePath(e.FullPath))
-                _queue.Enqueue(New CreateTask(ifile))
-                ' Queued behind the create task, so it runs after the upload's first attempt.
-                If _folder.DeleteAfterUpload Then
-                    _queue.Enqueue(New DeleteLocalTask(ifile))
+            Try
+                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
+                    Log.Info("OnFileCreated: " & e.FullPath)
+                    Dim ifile = New ImportFile(_folder, New FilePath(e.FullPath))
+                    _queue.Enqueue(New CreateTask(ifile))
+                    ' Queued behind the create task, so it runs after the upload's first attempt.
+                    If _folder.DeleteAfterUpload Then
+                        _queue.Enqueue(New DeleteLocalTask(ifile))
+                    End If
                 End If
-            End If
+            Catch ex As IOException
+                Log.Warn("OnFileCreated: file no longer accessible: " & e.FullPath, ex)
+            End Try
         End SyncLock
     End Sub
 
     Private Sub OnFileChanged(source As Object, e As FileSystemEventArgs)
         SyncLock (SyncLockObject)
-            If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                Log.Info("OnFileChanged: " & e.FullPath)
-                _queue.Enqueue(New UpdateTask(New ImportFile(_folder, New FilePath(e.FullPath))))
-            End If
+            Try
+                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
+                    Log.Info("OnFileChanged: " & e.FullPath)
+                    _queue.Enqueue(New UpdateTask(New ImportFile(_folder, New FilePath(e.FullPath))))
+                End If
+            Catch ex As IOException
+                Log.Warn("OnFileChanged: file no longer accessible: " & e.FullPath, ex)
+            End Try
         End SyncLock
     End Sub
 
@@ -87,10 +95,14 @@ Public Class FolderWatcher
         SyncLock (SyncLockObject)
             ' The hidden check uses the new name; the task holds the old path as the file and the
             ' new path as the target.
-            If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                Log.Info("OnFileRenamed: " & e.OldFullPath)
-                _queue.Enqueue(New RenameTask(New ImportFile(_folder, New FilePath(e.OldFullPath)), New FilePath(e.FullPath)))
-            End If
+            Try
+                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
+                    Log.Info("OnFileRenamed: " & e.OldFullPath)
+                    _queue.Enqueue(New RenameTask(New ImportFile(_folder, New FilePath(e.OldFullPath)), New FilePath(e.FullPath)))
+                End If
+            Catch ex As IOException
+                Log.Warn("OnFileRenamed: file no longer accessible: " & e.FullPath, ex)
+            End Try
         End SyncLock
     End Sub
 
