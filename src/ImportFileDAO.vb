@@ -39,7 +39,13 @@ Public Class ImportFileDAO
             End Using
         Catch ex As OleDbException
             Log.Error("delete import folder from client database failed", ex)
-            transaction.Rollback()
+            If transaction IsNot Nothing Then
+                Try
+                    transaction.Rollback()
+                Catch rollbackEx As Exception
+                    Log.Warn("rollback of import folder delete failed", rollbackEx)
+                End Try
+            End If
             Throw New SystemException(ErrorCode.DatasourceError)
         End Try
     End Sub
@@ -62,7 +68,13 @@ Public Class ImportFileDAO
             End Using
         Catch ex As OleDbException
             Log.Error("delete import task from client database failed", ex)
-            transaction.Rollback()
+            If transaction IsNot Nothing Then
+                Try
+                    transaction.Rollback()
+                Catch rollbackEx As Exception
+                    Log.Warn("rollback of import file delete failed", rollbackEx)
+                End Try
+            End If
             Throw New SystemException(ErrorCode.DatasourceError)
         End Try
     End Sub
