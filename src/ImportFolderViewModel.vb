@@ -103,8 +103,9 @@ Public Class ImportFolderViewModel
 
     Public Property Package As DocumentPackage
         Set(value As DocumentPackage)
-            Me._status = ImportFolderViewModel.EntityStatus.Edited
+            Me.Status = ImportFolderViewModel.EntityStatus.Edited
             Me._package = value
+            NotifyPropertyChanged()
         End Set
         Get
              Return Me._package
@@ -113,8 +114,9 @@ Public Class ImportFolderViewModel
 
     Public Property DeleteAfterUpload As Boolean
         Set(value As Boolean)
-            Me._status = ImportFolderViewModel.EntityStatus.Edited
+            Me.Status = ImportFolderViewModel.EntityStatus.Edited
             Me._deleteAfterUpload = value
+            NotifyPropertyChanged()
         End Set
         Get
              Return Me._deleteAfterUpload
@@ -151,5 +153,7 @@ Public Class ImportFolderViewModel
         Me.Packages = _fileshareService.getDocumentPackages(Project.ID)
         Me.Packages.Insert(0, _dummyPackage)
         Me._package = Me.Packages.Find(Function(x) If(x IsNot Nothing, x.ID.Equals(SelectedID), False))
+        NotifyPropertyChanged("Packages")
+        NotifyPropertyChanged("Package")
     End Sub
 End Class
