@@ -125,7 +125,9 @@ Public Class LoginWidget
                 End If
             End If
 
-            tbDomain.Text = user.Domain.ToString
+            If user IsNot Nothing Then
+                tbDomain.Text = user.Domain.ToString
+            End If
         Catch UriFormatEx As UriFormatException
             ErrorDialog.Show(ErrorCode.InvalidDomain)
         Catch ex As SystemException
