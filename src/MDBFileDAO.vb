@@ -112,12 +112,13 @@ Public Class MDBFileDAO
 
         Catch ex As OleDbException
             ' Database errors reach the caller as a SystemException carrying DatasourceError.
-            ' Any other exception is only logged, and the insert returns normally.
+            ' Any other exception is logged and reported the same way.
             Log.Error("insert into client database failed", ex)
             Throw New SystemException(ErrorCode.DatasourceError)
 
         Catch ex2 As Exception
             Log.Error(ex2)
+            Throw New SystemException(ErrorCode.DatasourceError)
         Finally
             If transaction IsNot Nothing Then
                 transaction.Commit()
@@ -198,6 +199,7 @@ Public Class MDBFileDAO
 
         Catch ex2 As Exception
             Log.Error(ex2)
+            Throw New SystemException(ErrorCode.DatasourceError)
         Finally
             If transaction IsNot Nothing Then
                 transaction.Commit()
@@ -249,6 +251,7 @@ Public Class MDBFileDAO
 
         Catch ex2 As Exception
             Log.Error(ex2)
+            Throw New SystemException(ErrorCode.DatasourceError)
         Finally
             If transaction IsNot Nothing Then
                 transaction.Commit()
@@ -321,8 +324,8 @@ Public Class MDBFileDAO
 
         Catch ex2 As Exception
             Log.Error(ex2)
-            ' Nothing is returned for any error other than an OleDbException.
-            Return Nothing
+            ' Any error other than an OleDbException is also reported as DatasourceError.
+            Throw New SystemException(ErrorCode.DatasourceError)
         Finally
             If transaction IsNot Nothing Then
                 transaction.Commit()
