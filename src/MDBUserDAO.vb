@@ -58,15 +58,13 @@ Public Class MDBUserDAO
             addCommand.Parameters.AddWithValue("@password", _encryption.encryptString(user.Password))
 
             addCommand.ExecuteNonQuery()
+            transaction.Commit()
         Catch ex As OleDbException
             Log.Error("insert into client database failed", ex)
             ' Only OleDbException is turned into a SystemException with DatasourceError; other
             ' exceptions pass through unchanged.
             Throw New SystemException(ErrorCode.DatasourceError)
         Finally
-            If transaction IsNot Nothing Then
-                transaction.Commit()
-            End If
             _db.Close()
         End Try
         RaiseEvent DataSourceChanged()
@@ -105,9 +103,12 @@ Public Class MDBUserDAO
             Log.Error("reading from client database failed", ex)
             Throw New SystemException(ErrorCode.DatasourceError)
         Finally
-            If transaction IsNot Nothing Then transaction.Commit()
             If reader IsNot Nothing Then reader.Close()
-            _db.Close()
+            Try
+                If transaction IsNot Nothing Then transaction.Commit()
+            Finally
+                _db.Close()
+            End Try
         End Try
     End Function
 
@@ -139,9 +140,12 @@ Public Class MDBUserDAO
             Log.Error("reading from client database failed", ex)
             Throw New SystemException(ErrorCode.DatasourceError)
         Finally
-            If transaction IsNot Nothing Then transaction.Commit()
             If reader IsNot Nothing Then reader.Close()
-            _db.Close()
+            Try
+                If transaction IsNot Nothing Then transaction.Commit()
+            Finally
+                _db.Close()
+            End Try
         End Try
     End Function
 
@@ -167,13 +171,11 @@ Public Class MDBUserDAO
             removeCommand.Parameters.AddWithValue("@UserID", user.ID)
 
             removeCommand.ExecuteNonQuery()
+            transaction.Commit()
         Catch ex As OleDbException
             Log.Error("removing from client database failed", ex)
             Throw New SystemException(ErrorCode.DatasourceError)
         Finally
-            If transaction IsNot Nothing Then
-                transaction.Commit()
-            End If
             _db.Close()
         End Try
         RaiseEvent DataSourceChanged()
