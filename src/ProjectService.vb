@@ -43,6 +43,9 @@ Public Class ProjectService
         Else
             Try
                 Dim project As Project = _projectDAO.getProject(_currentUser, id)
+                If project Is Nothing Then
+                    Return Nothing
+                End If
                 project.SetDirRootNode(_projectDAO.getDirectoryTree(_currentUser, project.ID))
                 Return project
             Catch ex As Exception
