@@ -31,9 +31,9 @@ Public MustInherit Class ScanDialogBase
 
         File.ProjectID = ProjectID
         File.DestinationTreeID = TreeID
-        ' The name has minute resolution, so dialogs opened within the same minute share this
-        ' path.
-        File.ClientFilePath = New FilePath(My.Computer.FileSystem.SpecialDirectories.Temp, "scan_" & Date.Now.ToString("MM-dd-yyyy-HH-mm") & ".pdf")
+        ' The name has millisecond resolution, so dialogs opened at different times get separate
+        ' paths.
+        File.ClientFilePath = New FilePath(My.Computer.FileSystem.SpecialDirectories.Temp, "scan_" & Date.Now.ToString("MM-dd-yyyy-HH-mm-ss-fff") & ".pdf")
         File.DisplayName = File.ClientFilePath.GetFilenameWithoutSuffix
 
         FileInfoWidget.Display(New List(Of File) From {File})
@@ -104,6 +104,8 @@ Public MustInherit Class ScanDialogBase
             Dim img As XImage = XImage.FromFile(imagePath)
 
             XGr.DrawImage(img, 0, 0)
+            img.Dispose()
+            XGr.Dispose()
         Next
 
         document.Save(File.ClientFilePath.GetPath())
