@@ -91,12 +91,14 @@ Public Class SettingsDialog
                     RestartApplication = True
                     Select Case f.Status
                         Case ImportFolderViewModel.EntityStatus.Created
-                            _importService.CreateFolder(f.AsEntity(_currentUser))
+                            f.ID = _importService.CreateFolder(f.AsEntity(_currentUser)).ID
+                            f.Status = ImportFolderViewModel.EntityStatus.Unchanged
                         Case ImportFolderViewModel.EntityStatus.Edited
                             ' An edit is stored as deleting the old record and then creating one
                             ' from the current values.
                             _importService.DeleteFolder(f.ID)
-                            _importService.CreateFolder(f.AsEntity(_currentUser))
+                            f.ID = _importService.CreateFolder(f.AsEntity(_currentUser)).ID
+                            f.Status = ImportFolderViewModel.EntityStatus.Unchanged
                         Case ImportFolderViewModel.EntityStatus.Removed
                             _importService.DeleteFolder(f.ID)
                     End Select
