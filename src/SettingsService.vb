@@ -436,9 +436,8 @@ Public Class SettingsService
         Dim identifier As String = GetIdentifyVersionIdentifier()
 
         ' And does not short-circuit, so fileName.Contains always runs and a Nothing fileName
-        ' throws even when the option is off. With an empty identifier, Contains is true and
-        ' IndexOf returns 0, so the prefix part becomes "^".
-        Dim doPartIdentifier As Boolean = GetIdentifyVersionByFilenameUntilIdentifier() And fileName.Contains(identifier)
+        ' throws even when the option is off. An empty identifier leaves the prefix part off.
+        Dim doPartIdentifier As Boolean = GetIdentifyVersionByFilenameUntilIdentifier() And Not String.IsNullOrEmpty(identifier) And fileName.Contains(identifier)
         Dim doFullMatch As Boolean = GetIdentifyVersionByFilename()
 
         Dim pattern As String = ""

@@ -60,6 +60,9 @@ Public Class SettingsTests
         Assert.Equal("^Report_v2\.docx$|^Report", settings.GetIdentifyVersionRegex("Report_v2.docx"))
         settings.SetIdentifyVersionByFilename(False)
         Assert.Equal("^Report", settings.GetIdentifyVersionRegex("Report_v2.docx"))
+        ' An empty identifier gives no pattern, rather than one that matches every name.
+        settings.SetIdentifyVersionIdentifier("")
+        Assert.Equal("", settings.GetIdentifyVersionRegex("Report_v2.docx"))
     End Sub
 
     <Fact>
