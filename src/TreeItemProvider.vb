@@ -160,6 +160,9 @@ Public Class TreeItem
         Dim child = Children.ToList.Find(Function(x As TreeItem) ViewModel.Equals(x.ViewModel))
         If child IsNot Nothing Then
             Children.Remove(child)
+            child.SetSelected(False, False, True)
+            verifySelectedState()
+            _selectionHandler.Notify()
             Return True
         Else
             For Each item In Children
@@ -203,6 +206,8 @@ Public Class TreeItem
                 ' tick, and the parent is not re-verified on this path.
                 If Not child.SetSelected(_isSelected, False, True) Then
                     _isSelected = Nothing
+                    _selectionHandler.Update(Me, _isSelected)
+                    NotifyPropertyChanged(Nothing)
                     Return False
                 End If
             Next
@@ -220,14 +225,13 @@ Public Class TreeItem
 
     ''' <summary>
     ''' Derives this node's tick from its children. All True gives True, all False gives False, any
-    ''' difference gives Nothing. Once the result is Nothing it stays Nothing, because a comparison
-    ''' with Nothing is never true.
+    ''' difference gives Nothing. Once the result is Nothing it stays Nothing.
     ''' </summary>
     Private Sub verifySelectedState()
         If Children.Count Then
             Dim last = Children(0).IsSelected
             For Each child In Children
-                If last <> child.IsSelected Then
+                If Not Nullable.Equals(last, child.IsSelected) Then
                     last = Nothing
                 End If
             Next
@@ -323,7 +327,7 @@ Public Class TreeItemProvider
             path = ViewModel.File.VirtualFilePath.GetPath()
         End If
         ' Remove base path for server tree display
-        If _rootPath IsNot Nothing Then path = path.Replace(_rootPath, "")
+        If _rootPath IsNot Nothing AndAlso path.StartsWith(_rootPath, StringComparison.Ordinal) Then path = path.Substring(_rootPath.Length)
         Dim parts As List(Of String) = New FilePath(path).getParts()
         Dim parent = _root
         ' Each prefix of the path is looked up from the root. Existing folders are reused and
