@@ -14,9 +14,10 @@ Public Class Updater
 
     Public Function update() As Boolean
         Try
-            Dim webClient As New WebClient()
             Dim dest As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\winclient_setup.msi"
-            webClient.DownloadFile(REMOTE_SETUP_ADDRESS, dest)
+            Using webClient As New WebClient()
+                webClient.DownloadFile(REMOTE_SETUP_ADDRESS, dest)
+            End Using
             Process.Start(dest)
             Return True
         Catch ex As Exception
