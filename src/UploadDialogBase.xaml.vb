@@ -158,7 +158,7 @@ Public MustInherit Class UploadDialogBase
     End Sub
 
     Private Sub EnableInput(enabled As Boolean)
-        FileInfoWidget.IsEnabled = enabled
+        FileInfoWidget.IsEnabled = enabled AndAlso ListView.SelectedFiles().Count > 0
         RbUploadDirectories.IsEnabled = enabled
         RbUploadFilesOnly.IsEnabled = enabled
         ComboBox.IsEnabled = enabled
