@@ -91,6 +91,7 @@ Public Class Uploader
                 Dim boundary As String = "----------" & DateTime.Now.Ticks.ToString("x")
 
                 Dim bytes1() As Byte = System.Text.Encoding.ASCII.GetBytes(vbCrLf & "--" & boundary & vbCrLf)
+                Dim bytes3() As Byte = System.Text.Encoding.ASCII.GetBytes(vbCrLf & "--" & boundary & "--" & vbCrLf)
 
                 ' header that refers to file content boundary
                 Dim headerTemplate As String = "Content-Disposition: form-data; name=""{0}""; filename=""{1}""" & vbCrLf & "Content-Type: {2}" & vbCrLf & vbCrLf
@@ -109,10 +110,10 @@ Public Class Uploader
                 request.Timeout = Threading.Timeout.Infinite
                 ' HTTP/1.0 with KeepAlive off gives each upload its own connection.
                 request.ProtocolVersion = Net.HttpVersion.Version10
-                ' The delimiter line goes out twice, before the header and after the file. For
-                ' example, a 150-byte header, a 10000-byte file and a 36-byte delimiter give 150 +
-                ' 10000 + 72 = 10222.
-                request.ContentLength = bytes2.Length + stream.Length + (bytes1.Length * 2)
+                ' The delimiter line goes before the header and the closing delimiter, two bytes
+                ' longer, after the file. For example, a 150-byte header, a 10000-byte file and a
+                ' 36-byte delimiter give 150 + 10000 + 36 + 38 = 10224.
+                request.ContentLength = bytes2.Length + stream.Length + bytes1.Length + bytes3.Length
 
                 ' dump your file content here
                 Using requestStream As IO.Stream = request.GetRequestStream()
@@ -148,7 +149,7 @@ Public Class Uploader
                     End While
 
                     ' get request response
-                    requestStream.Write(bytes1, 0, bytes1.Length)
+                    requestStream.Write(bytes3, 0, bytes3.Length)
                     ' GetResponse throws WebException on error status codes, which then reach
                     ' UploadFailed.
                     Using response As Net.HttpWebResponse = request.GetResponse

@@ -6,9 +6,7 @@
 Imports System.Threading
 Imports Microsoft.AspNetCore.Builder
 Imports Microsoft.AspNetCore.Http
-Imports Microsoft.AspNetCore.WebUtilities
 Imports Microsoft.Extensions.DependencyInjection
-Imports Microsoft.Net.Http.Headers
 Imports SoapCore
 
 Module Program
@@ -49,16 +47,15 @@ Module Program
     End Sub
 
     ''' <summary>
-    ''' Stores the multipart field "file" at the server path ?path=. The client's Uploader ends the
-    ''' body with a plain delimiter instead of the closing one, so only the first part is read.
+    ''' Stores the multipart field "file" at the server path ?path=. The whole body is read, so a
+    ''' body without its closing delimiter fails.
     ''' </summary>
     Private Async Function Upload(context As HttpContext) As Task
-        Dim boundary = HeaderUtilities.RemoveQuotes(MediaTypeHeaderValue.Parse(context.Request.ContentType).Boundary).Value
-        Dim section = Await New MultipartReader(boundary, context.Request.Body).ReadNextSectionAsync()
+        Dim form = Await context.Request.ReadFormAsync()
         Dim target = Store.DiskPath(context.Request.Query("path"))
         Directory.CreateDirectory(Path.GetDirectoryName(target))
         Using file = System.IO.File.Create(target)
-            Await section.Body.CopyToAsync(file)
+            Await form.Files("file").CopyToAsync(file)
         End Using
     End Function
 
