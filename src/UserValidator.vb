@@ -40,8 +40,8 @@ Public Class UserValidator
             Throw New SystemException(ErrorCode.InvalidParameters, "user must not be null")
         End If
         ' -1 marks an unset ID, so other values pass, including other negative ones. Or evaluates
-        ' every operand, so Domain is always read.
-        If user.ID = -1 Or user.ClientID = -1 Or String.IsNullOrEmpty(user.Domain.ToString) Then
+        ' every operand; a missing Domain is caught before Domain is read.
+        If user.ID = -1 Or user.ClientID = -1 Or user.Domain Is Nothing OrElse String.IsNullOrEmpty(user.Domain.ToString) Then
             Log.Error("ID, ClientID Or domain not set")
             Throw New SystemException(ErrorCode.InvalidParameters, "user not identificable")
         End If
