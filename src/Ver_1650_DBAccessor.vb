@@ -75,6 +75,9 @@ Partial Public Class Ver_1650_DBAccessor
         userTable.Columns.Add("passwd")
         Try
             ownerKey = Registry.CurrentUser.OpenSubKey(REGISTRY_PATH, False)
+            If ownerKey Is Nothing Then
+                Return userTable
+            End If
             For Each user As String In ownerKey.GetSubKeyNames
                 Dim clientID As Object = readFromRegistry(REGISTRY_PATH & "\" & user, CLIENTID_KEY)
                 Dim username As Object = readFromRegistry(REGISTRY_PATH & "\" & user, USERNAME_KEY)
@@ -92,6 +95,9 @@ Partial Public Class Ver_1650_DBAccessor
                 userTable.Rows.Add(newUserID, clientID, domain.ToString, username, password)
             Next user
 
+            ownerKey.Close()
+            ownerKey = Nothing
+            Registry.CurrentUser.DeleteSubKeyTree(REGISTRY_PATH)
             Return userTable
 
         Catch ex As Exception
@@ -100,7 +106,6 @@ Partial Public Class Ver_1650_DBAccessor
             If ownerKey IsNot Nothing Then
                 ownerKey.Close()
             End If
-            Registry.CurrentUser.DeleteSubKeyTree(REGISTRY_PATH)
         End Try
     End Function
 
@@ -203,13 +208,14 @@ Partial Public Class Ver_1650_DBAccessor
                 newCmd.Parameters.AddWithValue("@password", Row("passwd"))
                 newCmd.ExecuteNonQuery()
             Next Row
+            transaction.Commit()
 
         Catch ex As Exception
+            If transaction IsNot Nothing Then
+                transaction.Rollback()
+            End If
             Throw ex
         Finally
-            If transaction IsNot Nothing Then
-                transaction.Commit()
-            End If
             dbConnection.Close()
         End Try
     End Sub
@@ -246,13 +252,14 @@ Partial Public Class Ver_1650_DBAccessor
                 newCmd.Parameters.Add("@EditDate", OleDbType.Date).Value = Row("edit_date")
                 newCmd.ExecuteNonQuery()
             Next Row
+            transaction.Commit()
 
         Catch ex As Exception
+            If transaction IsNot Nothing Then
+                transaction.Rollback()
+            End If
             Throw ex
         Finally
-            If transaction IsNot Nothing Then
-                transaction.Commit()
-            End If
             dbConnection.Close()
         End Try
     End Sub
