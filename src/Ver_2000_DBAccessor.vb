@@ -89,20 +89,23 @@ Partial Public Class Ver_2000_DBAccessor
             ' OLE DB binds by position, so these calls must keep the placeholder order. For
             ' example, @domain reaches the url column only because it is third.
             For Each row In userTable.Rows
-                Dim cmd = New OleDbCommand(sql, conn, trans)
-                cmd.Parameters.AddWithValue("@userID", row("user_id"))
-                cmd.Parameters.AddWithValue("@clientID", row("client_id"))
-                cmd.Parameters.AddWithValue("@domain", row("url"))
-                cmd.Parameters.AddWithValue("@username", row("user_name"))
-                cmd.Parameters.AddWithValue("@password", row("passwd"))
-                cmd.ExecuteNonQuery()
+                Using cmd = New OleDbCommand(sql, conn, trans)
+                    cmd.Parameters.AddWithValue("@userID", row("user_id"))
+                    cmd.Parameters.AddWithValue("@clientID", row("client_id"))
+                    cmd.Parameters.AddWithValue("@domain", row("url"))
+                    cmd.Parameters.AddWithValue("@username", row("user_name"))
+                    cmd.Parameters.AddWithValue("@password", row("passwd"))
+                    cmd.ExecuteNonQuery()
+                End Using
             Next
+            trans.Commit()
+            trans = Nothing
 
         Catch ex As Exception
             Throw ex
 
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
@@ -120,38 +123,41 @@ Partial Public Class Ver_2000_DBAccessor
 
             ' All 21 values are bound by position, in the order of the column list in sql.
             For Each row In docTable.Rows
-                Dim cmd = New OleDbCommand(sql, conn, trans)
-                cmd.Parameters.AddWithValue("@Domain", row("owner_url"))
-                cmd.Parameters.AddWithValue("@ClientID", row("owner_client_id"))
-                cmd.Parameters.AddWithValue("@UserID", row("owner_user_id"))
-                cmd.Parameters.AddWithValue("@FileID", row("doc_id"))
-                cmd.Parameters.AddWithValue("@ProjectID", row("project_id"))
-                cmd.Parameters.AddWithValue("@Version", row("version"))
-                cmd.Parameters.AddWithValue("@DisplayName", row("display_name"))
-                cmd.Parameters.AddWithValue("@Desc", row("description"))
-                cmd.Parameters.AddWithValue("@Info1", row("info1"))
-                cmd.Parameters.AddWithValue("@Info2", row("info2"))
-                cmd.Parameters.AddWithValue("@Info3", row("info3"))
-                cmd.Parameters.AddWithValue("@Info4", row("info4"))
-                cmd.Parameters.AddWithValue("@Perm", row("permissions"))
-                cmd.Parameters.AddWithValue("@Not", row("notifications"))
-                cmd.Parameters.AddWithValue("@Tree", row("tree_id"))
-                cmd.Parameters.AddWithValue("@State", row("state"))
-                cmd.Parameters.AddWithValue("@VirtualPath", row("virtual_path"))
-                cmd.Parameters.AddWithValue("@LocalPath", row("local_path"))
-                cmd.Parameters.AddWithValue("@ServerPath", row("server_path"))
-                ' The dates are typed as OleDbType.Date explicitly rather than inferred from the
-                ' value.
-                cmd.Parameters.Add("@CreateDate", OleDbType.Date).Value = row("create_date")
-                cmd.Parameters.Add("@EditDate", OleDbType.Date).Value = row("edit_date")
-                cmd.ExecuteNonQuery()
+                Using cmd = New OleDbCommand(sql, conn, trans)
+                    cmd.Parameters.AddWithValue("@Domain", row("owner_url"))
+                    cmd.Parameters.AddWithValue("@ClientID", row("owner_client_id"))
+                    cmd.Parameters.AddWithValue("@UserID", row("owner_user_id"))
+                    cmd.Parameters.AddWithValue("@FileID", row("doc_id"))
+                    cmd.Parameters.AddWithValue("@ProjectID", row("project_id"))
+                    cmd.Parameters.AddWithValue("@Version", row("version"))
+                    cmd.Parameters.AddWithValue("@DisplayName", row("display_name"))
+                    cmd.Parameters.AddWithValue("@Desc", row("description"))
+                    cmd.Parameters.AddWithValue("@Info1", row("info1"))
+                    cmd.Parameters.AddWithValue("@Info2", row("info2"))
+                    cmd.Parameters.AddWithValue("@Info3", row("info3"))
+                    cmd.Parameters.AddWithValue("@Info4", row("info4"))
+                    cmd.Parameters.AddWithValue("@Perm", row("permissions"))
+                    cmd.Parameters.AddWithValue("@Not", row("notifications"))
+                    cmd.Parameters.AddWithValue("@Tree", row("tree_id"))
+                    cmd.Parameters.AddWithValue("@State", row("state"))
+                    cmd.Parameters.AddWithValue("@VirtualPath", row("virtual_path"))
+                    cmd.Parameters.AddWithValue("@LocalPath", row("local_path"))
+                    cmd.Parameters.AddWithValue("@ServerPath", row("server_path"))
+                    ' The dates are typed as OleDbType.Date explicitly rather than inferred from the
+                    ' value.
+                    cmd.Parameters.Add("@CreateDate", OleDbType.Date).Value = row("create_date")
+                    cmd.Parameters.Add("@EditDate", OleDbType.Date).Value = row("edit_date")
+                    cmd.ExecuteNonQuery()
+                End Using
             Next
+            trans.Commit()
+            trans = Nothing
 
         Catch ex As Exception
             Throw ex
 
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
