@@ -130,8 +130,10 @@ Partial Public Class Ver_2100_DBAccessor
                 cmd.Parameters.AddWithValue("@tree_id", row("tree_id"))
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
@@ -158,8 +160,10 @@ Partial Public Class Ver_2100_DBAccessor
                 cmd.Parameters.AddWithValue("@remote_version", row("remote_version"))
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
@@ -188,12 +192,14 @@ Partial Public Class Ver_2100_DBAccessor
                 cmd.Parameters.AddWithValue("@password", row("passwd"))
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
 
         Catch ex As Exception
             Throw ex
 
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
@@ -240,12 +246,14 @@ Partial Public Class Ver_2100_DBAccessor
                 cmd.Parameters.Add("@EditDate", OleDbType.Date).Value = row("edit_date")
                 cmd.ExecuteNonQuery()
             Next
+            trans.Commit()
+            trans = Nothing
 
         Catch ex As Exception
             Throw ex
 
         Finally
-            If trans IsNot Nothing Then trans.Commit()
+            If trans IsNot Nothing Then trans.Rollback()
             conn.Close()
         End Try
     End Sub
