@@ -138,9 +138,11 @@ Partial Public Class Ver_2200_DBAccessor
                 cmd.Parameters.AddWithValue("@ges_id", row.Item("ges_id"))
                 cmd.ExecuteNonQuery()
             Next
+            OTran.Commit()
+            OTran = Nothing
         Finally
             If OTran IsNot Nothing Then
-                OTran.Commit()
+                OTran.Rollback()
             End If
             con.Close()
         End Try
@@ -167,9 +169,11 @@ Partial Public Class Ver_2200_DBAccessor
                 cmd.Parameters.AddWithValue("@remote_version", row.Item("remote_version"))
                 cmd.ExecuteNonQuery()
             Next
+            OTran.Commit()
+            OTran = Nothing
         Finally
             If OTran IsNot Nothing Then
-                OTran.Commit()
+                OTran.Rollback()
             End If
             con.Close()
         End Try
@@ -195,11 +199,13 @@ Partial Public Class Ver_2200_DBAccessor
                 cmd.Parameters.AddWithValue("@password", userRow.Item("passwd"))
                 cmd.ExecuteNonQuery()
             Next
+            OTran.Commit()
+            OTran = Nothing
         Catch ex As Exception
             Throw ex
         Finally
             If OTran IsNot Nothing Then
-                OTran.Commit()
+                OTran.Rollback()
             End If
             con.Close()
         End Try
@@ -245,11 +251,13 @@ Partial Public Class Ver_2200_DBAccessor
                 cmd.Parameters.Add("@EditDate", OleDbType.Date).Value = userRow.Item("edit_date")
                 cmd.ExecuteNonQuery()
             Next
+            OTran.Commit()
+            OTran = Nothing
         Catch ex As Exception
             Throw ex
         Finally
             If OTran IsNot Nothing Then
-                OTran.Commit()
+                OTran.Rollback()
             End If
             con.Close()
         End Try
