@@ -128,7 +128,7 @@ Partial Public Class WebBrowserHandler
         Dim path As String = _browser.Source.AbsoluteUri
         If path.Contains("/login.aspx") Then
             Return WebPage.Login
-        ElseIf path.Contains("/pl/dokumente.aspx") Then
+        ElseIf path.Contains("/pl/documents.aspx") Then
             Return WebPage.Documents
         Else
             Return WebPage.Other
