@@ -108,7 +108,12 @@ Public Class FileUploadDialog
                 ' The search pattern is built by the settings service from the local file
                 ' name. It is matched against Filename in the file's own project and
                 ' destination folder only.
-                Dim foundFiles = _fileService.findFiles(file.ProjectID, file.DestinationTreeID, IFileWebService.MatchingField.Filename, _settingsService.GetIdentifyVersionRegex(file.ClientFilePath.GetFilename))
+                Dim pattern = _settingsService.GetIdentifyVersionRegex(file.ClientFilePath.GetFilename)
+                ' An empty pattern would match every document, so such a file is not searched.
+                If pattern = "" Then
+                    Continue For
+                End If
+                Dim foundFiles = _fileService.findFiles(file.ProjectID, file.DestinationTreeID, IFileWebService.MatchingField.Filename, pattern)
                 If (foundFiles.Count > 0) Then
                     dialog.AddFile(file, foundFiles)
                 End If
