@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Import folders (issue 7) against the server stand-in: FolderWatcher, its ImportTaskQueue and
+''' Import folders against the server stand-in: FolderWatcher, its ImportTaskQueue and
 ''' the tasks over an in-memory DAO, with user anna and folder "Floor 1" (project 1, tree 3).
 ''' Mono's FileSystemWatcher reports Unix paths, which the client's FilePath does not take, so the
 ''' tests raise the watcher's events themselves, with the backslash paths Windows reports.

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 5 (and the document packages of issue 4) through the client's own classes against the
+''' Document jobs and document packages through the client's own classes against the
 ''' server stand-in: UploadService and FileService share one FileWebService, logged in as anna.
 ''' Uploads go to the folder "Plans" (ID 2) of project 1.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 4 through the client's own classes against the server stand-in: log-in, saved logins,
+''' User jobs through the client's own classes against the server stand-in: log-in, saved logins,
 ''' groups and users, projects and folders, info field settings.
 ''' </summary>
 <Collection("Server")>
