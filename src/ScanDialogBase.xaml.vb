@@ -94,8 +94,8 @@ Public MustInherit Class ScanDialogBase
         Dim document As New PdfDocument()
 
         For i As Integer = 0 To _twain.ImageCount - 1
-            ' Each page gets a numbered PNG next to the PDF; page 2 of scan_<stamp>.pdf becomes
-            ' scan_<stamp>_2.png.
+            ' Each page gets a PNG next to the PDF, numbered from 0; page 2 of scan_<stamp>.pdf
+            ' becomes scan_<stamp>_1.png.
             imagePath = File.ClientFilePath.GetDir() & "\" & File.ClientFilePath.GetFilenameWithoutSuffix() & "_" & i & ".png"
 
             _twain.GetImage(i).Save(imagePath, System.Drawing.Imaging.ImageFormat.Png)
