@@ -54,32 +54,24 @@ Public Class FolderWatcher
 
     Private Sub OnFileCreated(source As Object, e As FileSystemEventArgs)
         SyncLock (SyncLockObject)
-            Try
-                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                    Log.Info("OnFileCreated: " & e.FullPath)
-                    Dim ifile = New ImportFile(_folder, New FilePath(e.FullPath))
-                    _queue.Enqueue(New CreateTask(ifile))
-                    ' Queued behind the create task, so it runs after the upload's first attempt.
-                    If _folder.DeleteAfterUpload Then
-                        _queue.Enqueue(New DeleteLocalTask(ifile))
-                    End If
+            If Not IsHiddenOrGone(e.FullPath) Then
+                Log.Info("OnFileCreated: " & e.FullPath)
+                Dim ifile = New ImportFile(_folder, New FilePath(e.FullPath))
+                _queue.Enqueue(New CreateTask(ifile))
+                ' Queued behind the create task, so it runs after the upload's first attempt.
+                If _folder.DeleteAfterUpload Then
+                    _queue.Enqueue(New DeleteLocalTask(ifile))
                 End If
-            Catch ex As IOException
-                Log.Warn("OnFileCreated: file no longer accessible: " & e.FullPath, ex)
-            End Try
+            End If
         End SyncLock
     End Sub
 
     Private Sub OnFileChanged(source As Object, e As FileSystemEventArgs)
         SyncLock (SyncLockObject)
-            Try
-                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                    Log.Info("OnFileChanged: " & e.FullPath)
-                    _queue.Enqueue(New UpdateTask(New ImportFile(_folder, New FilePath(e.FullPath))))
-                End If
-            Catch ex As IOException
-                Log.Warn("OnFileChanged: file no longer accessible: " & e.FullPath, ex)
-            End Try
+            If Not IsHiddenOrGone(e.FullPath) Then
+                Log.Info("OnFileChanged: " & e.FullPath)
+                _queue.Enqueue(New UpdateTask(New ImportFile(_folder, New FilePath(e.FullPath))))
+            End If
         End SyncLock
     End Sub
 
@@ -95,16 +87,25 @@ Public Class FolderWatcher
         SyncLock (SyncLockObject)
             ' The hidden check uses the new name; the task holds the old path as the file and the
             ' new path as the target.
-            Try
-                If (New FileInfo(e.FullPath).Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                    Log.Info("OnFileRenamed: " & e.OldFullPath)
-                    _queue.Enqueue(New RenameTask(New ImportFile(_folder, New FilePath(e.OldFullPath)), New FilePath(e.FullPath)))
-                End If
-            Catch ex As IOException
-                Log.Warn("OnFileRenamed: file no longer accessible: " & e.FullPath, ex)
-            End Try
+            If Not IsHiddenOrGone(e.FullPath) Then
+                Log.Info("OnFileRenamed: " & e.OldFullPath)
+                _queue.Enqueue(New RenameTask(New ImportFile(_folder, New FilePath(e.OldFullPath)), New FilePath(e.FullPath)))
+            End If
         End SyncLock
     End Sub
+
+    ''' <summary>
+    ''' True for a hidden file, and for one that is gone before its event is handled, where reading
+    ''' its attributes throws on the watcher's thread. The handlers queue neither.
+    ''' </summary>
+    Private Function IsHiddenOrGone(path As String) As Boolean
+        Try
+            Return (New FileInfo(path).Attributes And FileAttributes.Hidden) = FileAttributes.Hidden
+        Catch ex As IOException
+            Log.Warn("file no longer accessible: " & path, ex)
+            Return True
+        End Try
+    End Function
 
     Sub Sync()
         ' The scan is skipped while any task is waiting, so it never queues tasks alongside
