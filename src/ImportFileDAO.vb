@@ -39,13 +39,7 @@ Public Class ImportFileDAO
             End Using
         Catch ex As OleDbException
             Log.Error("delete import folder from client database failed", ex)
-            If transaction IsNot Nothing Then
-                Try
-                    transaction.Rollback()
-                Catch rollbackEx As Exception
-                    Log.Warn("rollback of import folder delete failed", rollbackEx)
-                End Try
-            End If
+            ' End Using has closed the connection, which rolled the transaction back.
             Throw New SystemException(ErrorCode.DatasourceError)
         End Try
     End Sub
@@ -68,13 +62,7 @@ Public Class ImportFileDAO
             End Using
         Catch ex As OleDbException
             Log.Error("delete import task from client database failed", ex)
-            If transaction IsNot Nothing Then
-                Try
-                    transaction.Rollback()
-                Catch rollbackEx As Exception
-                    Log.Warn("rollback of import file delete failed", rollbackEx)
-                End Try
-            End If
+            ' End Using has closed the connection, which rolled the transaction back.
             Throw New SystemException(ErrorCode.DatasourceError)
         End Try
     End Sub
