@@ -66,24 +66,20 @@ Public Class DatabaseUpdater
     End Function
 
     Private Sub MigrateDB()
-        Try
-            'if new version of db is available-> migrate db =>
-            'old version dbaccessor read
-            Dim oldDB As BaseDBAccessor = getDBAccessor(getOldVersion())
-            Dim newDB As BaseDBAccessor = getDBAccessor(getNewVersion())
+        'if new version of db is available-> migrate db =>
+        'old version dbaccessor read
+        Dim oldDB As BaseDBAccessor = getDBAccessor(getOldVersion())
+        Dim newDB As BaseDBAccessor = getDBAccessor(getNewVersion())
 
-            oldDB.SetPath(getTmpDatabasePath())
-            newDB.SetPath(getLocalDatabasePath())
-            ' Nothing to migrate on a first start: the old version's database does not exist.
-            If Not My.Computer.FileSystem.FileExists(oldDB.GetPath()) Then
-                Return
-            End If
+        oldDB.SetPath(getTmpDatabasePath())
+        newDB.SetPath(getLocalDatabasePath())
+        ' Nothing to migrate on a first start: the old version's database does not exist.
+        If Not My.Computer.FileSystem.FileExists(oldDB.GetPath()) Then
+            Return
+        End If
 
-            Dim data As DataSet = oldDB.Read()
-            newDB.Write(data)
-        Catch e As Exception
-            Throw
-        End Try
+        Dim data As DataSet = oldDB.Read()
+        newDB.Write(data)
     End Sub
 
     Private Function getDBAccessor(ByVal version As Version) As BaseDBAccessor
