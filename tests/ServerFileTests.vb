@@ -40,7 +40,11 @@ Public Class ServerFileTests
         file.Size = New FileSize(size, FileSize.Format.B)
     End Sub
 
-    ''' <summary>Starts an upload and waits for it: Nothing when it went up, else its error.</summary>
+    ''' <summary>
+    ''' Starts an upload and waits until the service is idle again: Nothing when it went up, else
+    ''' its error. Without a WPF dispatcher the service finishes a task on a worker thread, after
+    ''' FileCompleted or UploadFailed, so the next upload waits for Completed.
+    ''' </summary>
     Private Function Upload(start As Action) As ErrorCode?
         start()
         Assert.True(_done.WaitOne(30000), "the upload did not end")
@@ -49,11 +53,13 @@ Public Class ServerFileTests
 
     Private Sub Uploaded(ByRef file As File) Handles _uploads.FileCompleted
         _error = Nothing
-        _done.Set()
     End Sub
 
     Private Sub Failed(ByRef file As File, e As ErrorCode) Handles _uploads.UploadFailed
         _error = e
+    End Sub
+
+    Private Sub Idle() Handles _uploads.Completed
         _done.Set()
     End Sub
 
