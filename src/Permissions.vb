@@ -133,6 +133,8 @@ Public Class Permissions
         End If
 
         Dim objP As Permissions = CType(obj, Permissions)
-        Return (Me._groupPermissions.Equals(objP._groupPermissions) AndAlso Me._userPermissions.Equals(objP._userPermissions))
+        ' Equal when both hold the same IDs with the same permissions, in any order.
+        Return (Me._groupPermissions.Count = objP._groupPermissions.Count AndAlso Not Me._groupPermissions.Except(objP._groupPermissions).Any() AndAlso
+                Me._userPermissions.Count = objP._userPermissions.Count AndAlso Not Me._userPermissions.Except(objP._userPermissions).Any())
     End Function
 End Class

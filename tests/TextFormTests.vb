@@ -14,6 +14,9 @@ Public Class TextFormTests
         Assert.Equal(0, read.UserPermissions().Count)
         Assert.Equal(Permissions.Permission.Read, read.GroupPermissions()(4))
         Assert.True(Permissions.FromString("5|L").IsEmpty())
+        ' Separate objects with the same entries are equal, in any order; another code is not.
+        Assert.True(Permissions.FromString("5|L,8|S&2|K").Equals(Permissions.FromString("8|S,5|L&2|K")))
+        Assert.False(Permissions.FromString("5|L&2|K").Equals(Permissions.FromString("5|S&2|K")))
     End Sub
 
     <Fact>
