@@ -41,10 +41,15 @@ Public Class DirectoryTreeItem
 
             Dim treeitems As New List(Of ExplorerTreeItem)
 
-            ' If the directory has vanished or cannot be listed, this throws and is not caught
-            ' here.
-            Dim childDirs As List(Of DirectoryInfo) = dirinf.GetDirectories.ToList
-            Dim childFiles As List(Of FileInfo) = dirinf.GetFiles.ToList
+            ' A directory that has vanished or cannot be listed shows no entries.
+            Dim childDirs As New List(Of DirectoryInfo)
+            Dim childFiles As New List(Of FileInfo)
+            Try
+                childDirs = dirinf.GetDirectories.ToList
+                childFiles = dirinf.GetFiles.ToList
+            Catch ex As IOException
+            Catch ex As UnauthorizedAccessException
+            End Try
 
             ' Folders are listed before files, and each group is sorted by full path.
             childDirs.Sort(Function(x, y) x.FullName.CompareTo(y.FullName))
