@@ -3,8 +3,8 @@ Imports System.Xml
 
 Public Class Updater
 
-    Private Const XML_FILE_ADDRESS As String = "http://updates.example/winclient/update/update.xml"
-    Private Const REMOTE_SETUP_ADDRESS As String = "http://updates.example/winclient/download/ObvidorSetup.msi"
+    Private Const XML_FILE_ADDRESS As String = "https://updates.example/winclient/update/update.xml"
+    Private Const REMOTE_SETUP_ADDRESS As String = "https://updates.example/winclient/download/ObvidorSetup.msi"
 
     Private Const WINCLIENT_VERSION_KEY As String = "version_winclient"
 
