@@ -202,8 +202,9 @@ Public Class FileWebService : Inherits WebServiceBase : Implements IFileWebServi
         End If
 
         ' Description and Info1 to Info4 go to the server in separate calls after the version row
-        ' exists. Their results are not checked, so the version stays stored even if one of them
-        ' fails.
+        ' exists, addressed to the new version. Their results are not checked, so the version stays
+        ' stored even if one of them fails.
+        file.FileVersion = pnVersionID
         updateDocumentInformation(file)
         Return pnVersionID
 
